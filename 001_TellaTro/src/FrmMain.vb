@@ -78,9 +78,9 @@ Public Class frmMain
         If e.RowIndex >= 0 AndAlso (e.ColumnIndex = grdResultsColumns.Register And grdResults.Rows(e.RowIndex).Cells(e.ColumnIndex).Value <> "N/A") Then
             Dim frmRegistrars As New frmRegistrars
 
-            ' Full-row single selection makes the selected row the clicked one. Splitting at the
-            ' first dot keeps multi-part extensions: "name.co.uk" gives ".co.uk".
-            frmRegistrars.DomainTLD = "." & grdResults.SelectedRows.Item(0).Cells(grdResultsColumns.Domain).Value.ToString().Split(New Char() {"."c}, 2)(1)
+            ' The clicked row, which may not be selected yet when CellClick is raised. Splitting at
+            ' the first dot keeps multi-part extensions: "name.co.uk" gives ".co.uk".
+            frmRegistrars.DomainTLD = "." & grdResults.Rows(e.RowIndex).Cells(grdResultsColumns.Domain).Value.ToString().Split(New Char() {"."c}, 2)(1)
 
             frmRegistrars.ShowDialog()
         End If

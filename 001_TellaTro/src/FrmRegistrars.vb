@@ -69,7 +69,7 @@ Public Class frmRegistrars
                 Process.Start("http://www.anrdoezrs.net/click-PUBLISHER_ID-LINK_ID")
             End If
 
-            Me.Dispose()
+            Me.Close()
         End Try
     End Sub
 End Class
