@@ -40,11 +40,12 @@ Public Module WhoisStub
         Dim stream As NetworkStream = client.GetStream()
         Dim strName As String = New StreamReader(stream, Encoding.ASCII).ReadLine().Trim()
         Dim strReply As String
+        Dim strReferral As String = Nothing
 
-        If registry.ContainsKey(strName) Then
+        If registry.TryGetValue(strName, strReferral) Then
           strReply = "Domain Name: " + strName.ToUpper() + vbCrLf
-          If registry(strName) <> "" Then
-            strReply += "Whois Server: " + registry(strName) + vbCrLf
+          If strReferral <> "" Then
+            strReply += "Whois Server: " + strReferral + vbCrLf
           End If
         Else
           strReply = "No match for """ + strName.ToUpper() + """." + vbCrLf

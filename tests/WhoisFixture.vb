@@ -13,15 +13,15 @@ Public Class WhoisFixture
 
     Private ReadOnly mListener As New TcpListener(IPAddress.Loopback, 43)
     Private ReadOnly mstrOldFolder As String = Environment.CurrentDirectory
+    Private ReadOnly mstrFolder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
 
     Public Sub New()
         Dim strBase As String = AppDomain.CurrentDomain.BaseDirectory
-        Dim strFolder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
 
-        Directory.CreateDirectory(strFolder)
-        File.Copy(Path.Combine(strBase, "stubs", "servers.lst"), Path.Combine(strFolder, "servers.lst"))
-        File.Copy(Path.Combine(strBase, "TestRegistrars.xml"), Path.Combine(strFolder, "Registrars.xml"))
-        Environment.CurrentDirectory = strFolder
+        Directory.CreateDirectory(mstrFolder)
+        File.Copy(Path.Combine(strBase, "stubs", "servers.lst"), Path.Combine(mstrFolder, "servers.lst"))
+        File.Copy(Path.Combine(strBase, "TestRegistrars.xml"), Path.Combine(mstrFolder, "Registrars.xml"))
+        Environment.CurrentDirectory = mstrFolder
 
         mListener.Start()
         Dim stubThread As New Threading.Thread(Sub() WhoisStub.WhoisStub.Serve(mListener, Path.Combine(strBase, "stubs", "registry.txt")))
@@ -32,6 +32,7 @@ Public Class WhoisFixture
     Public Sub Dispose() Implements IDisposable.Dispose
         mListener.Stop()
         Environment.CurrentDirectory = mstrOldFolder
+        Directory.Delete(mstrFolder, True)
     End Sub
 End Class
 
