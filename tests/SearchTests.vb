@@ -35,4 +35,9 @@ Public Class SearchTests
         Assert.Equal("Registered", New Whois("google.com").Status)
     End Sub
 
+    <Fact>
+    Public Sub NameWhoseServerCannotBeReachedIsNotReportedAsRegistered()
+        Assert.Equal("There was a problem.", New Whois("lost.com").Status)
+    End Sub
+
 End Class

@@ -18,8 +18,8 @@ Public Class frmMain
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         controlsEnabled(False)
 
-        ' One step per domain that populateSpecific builds; 3 keywords and 2 TLDs give 6.
-        proSearchProgress.Maximum = txtKeywords.Lines.Count() * chkTLD.CheckedItems.Count()
+        ' One step per domain that populateSpecific builds; 3 keywords and 2 TLDs give 6. Blank lines build none.
+        proSearchProgress.Maximum = txtKeywords.Lines.Count(Function(strLine) strLine.Trim() <> "") * chkTLD.CheckedItems.Count()
         proSearchProgress.Value = 0
         lstDomains.Clear()
         populateSpecific()
@@ -35,6 +35,7 @@ Public Class frmMain
 
     Private Sub populateSpecific()
         For Each keyword As String In txtKeywords.Lines
+            If keyword.Trim() = "" Then Continue For
             For Each TLD As String In chkTLD.CheckedItems
                 lstDomains.Add(DomainFunctions.removeTLD(keyword) & TLD)
             Next

@@ -9,6 +9,9 @@ Public Class Whois
   Private mstrDomain As String = ""
   Private mstrStatus As String = ""
 
+  ' The reply text of a lookup that failed, which is also its status.
+  Private Const mstrLookupFailed As String = "There was a problem."
+
   Private whoisTable As New Hashtable()
 
   Public Property Domain() As String
@@ -73,7 +76,9 @@ Public Class Whois
 
     ' The match text is tested against the last reply, which is the referred server's when there
     ' was one. For an IP, strTLD stays empty, so the "com" entry's text is used.
-    If queryTxt.Contains(getMatchText(strTLD)) Then
+    If queryTxt = mstrLookupFailed Then
+      Return mstrLookupFailed
+    ElseIf queryTxt.Contains(getMatchText(strTLD)) Then
       Return "Available"
     Else
       Return "Registered"
@@ -133,7 +138,7 @@ Public Class Whois
     Catch ex As System.Exception
       tcpclient.Close()
       ' Errors come back as reply text rather than as an exception.
-      Return "There was a problem."
+      Return mstrLookupFailed
     End Try
   End Function
 
@@ -143,17 +148,17 @@ Public Class Whois
     Dim whoisData As String()
 
     Try
-      Dim sr As StreamReader = File.OpenText(filename)
+      Using sr As StreamReader = File.OpenText(filename)
 
-      While sr.Peek() >= 0
-        whoisData = sr.ReadLine().Split("|"c)
-        ' Field 1 is the server and field 2 the match text. A repeated key makes Add throw, which
-        ' ends loading with only the earlier entries. A missing file gives an empty table.
-        If ((whoisData.GetLength(0) = 6) And Not whoisData(0).StartsWith("#")) Then
-          whoisTable.Add(whoisData(0), whoisData)
-        End If
-      End While
-      sr.Close()
+        While sr.Peek() >= 0
+          whoisData = sr.ReadLine().Split("|"c)
+          ' Field 1 is the server and field 2 the match text. A repeated key makes Add throw, which
+          ' ends loading with only the earlier entries. A missing file gives an empty table.
+          If ((whoisData.GetLength(0) = 6) And Not whoisData(0).StartsWith("#")) Then
+            whoisTable.Add(whoisData(0), whoisData)
+          End If
+        End While
+      End Using
     Catch ex As System.Exception
     End Try
 
