@@ -18,11 +18,11 @@ Public Class frmMain
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         controlsEnabled(False)
 
-        ' One step per domain that populateSpecific builds; 3 keywords and 2 TLDs give 6. Blank lines build none.
-        proSearchProgress.Maximum = txtKeywords.Lines.Count(Function(strLine) strLine.Trim() <> "") * chkTLD.CheckedItems.Count()
         proSearchProgress.Value = 0
         lstDomains.Clear()
         populateSpecific()
+        ' One step per domain that populateSpecific builds; 3 keywords and 2 TLDs give 6.
+        proSearchProgress.Maximum = lstDomains.Count
         whoisSearch()
 
         controlsEnabled(True)
