@@ -1,5 +1,4 @@
 Imports IxmeDor.WebUtilities.Domain
-Imports TellaTroObjects
 
 Public Class frmMain
     ''' <summary>
@@ -12,7 +11,6 @@ Public Class frmMain
     End Enum
 
     Dim lstDomains As New List(Of String)
-    Dim lstRegistrars As New Dictionary(Of String, String)
 
 #Region "Search"
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
@@ -89,7 +87,6 @@ Public Class frmMain
 
     Private Sub getRegistrars()
         Try
-            Dim lstRegistrars As New List(Of Registrar)
             Dim xmlDoc As New Xml.XmlDocument()
             ' Keeps the parser from fetching external DTDs or entities.
             xmlDoc.XmlResolver = Nothing

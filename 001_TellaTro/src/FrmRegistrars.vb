@@ -46,7 +46,6 @@ Public Class frmRegistrars
 
     Private Sub getRegistrars()
         Try
-            Dim lstRegistrars As New List(Of Registrar)
             Dim xmlDoc As New Xml.XmlDocument()
             xmlDoc.XmlResolver = Nothing
 
